@@ -16,7 +16,7 @@ Public Class ModuleSourceTests
         Return bmp
     End Function
 
-    ' Asserts that the Size-wide band from row Top shows Left on its left and Right on its right,
+    ' Asserts that row Top shows Left on its left half and Right on its right half,
     ' read a quarter of the way in from each side, away from the blended edges.
     Private Shared Sub AssertBand(ByVal Img As Bitmap, ByVal Top As Integer, ByVal Left As Color, ByVal Right As Color)
         Assert.Equal(Left.ToArgb(), Img.GetPixel(Img.Width \ 4, Top).ToArgb())
